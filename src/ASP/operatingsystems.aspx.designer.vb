@@ -9,6 +9,7 @@ Imports Telerik.Web.UI
 Namespace ASP
 Public Class admin_hostsoperatingsystems_operatingsystems_aspx
     Inherits Global.admin_hostsoperatingsystems_operatingsystems
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
