@@ -8,12 +8,10 @@ Namespace Telerik.Web.UI
     End Enum
 
     Public Enum GridKnownFunction
-        NoFilter
         Contains
     End Enum
 
     Public Enum AnimationType
-        None
         OutQuint
     End Enum
 
@@ -87,7 +85,6 @@ Namespace Telerik.Web.UI
 
     Public Class GridClientSettings
         Public Enum GridColumnsReorderMethod
-            Swap
             Reorder
         End Enum
 
