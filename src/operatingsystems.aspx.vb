@@ -61,8 +61,7 @@ Partial Class admin_hostsoperatingsystems_operatingsystems
         ' Resetting to the prompt item lets the same action be picked again.
         GridActionsComboBox2.SelectedValue = "Grid Layout Actions..."
 
-        Dim sbScriptText As String = "displayPopupMessage('Grid Settings Successfully Saved.');"
-        ScriptManager.RegisterStartupScript(CType(Me, Page), Me.GetType, "runJavaScript", sbScriptText.ToString, True)
+        ScriptManager.RegisterStartupScript(Me, Me.GetType, "runJavaScript", "displayPopupMessage('Grid Settings Successfully Saved.');", True)
 
     End Sub
 
@@ -75,9 +74,8 @@ Partial Class admin_hostsoperatingsystems_operatingsystems
     End Sub
 
     Protected Sub RadMenu2_ItemClick(sender As Object, e As Telerik.Web.UI.RadMenuEventArgs)
-        Dim i As String = e.Item.Value.ToString
         ' The item value holds fields joined by "¿"; the first is the operating system id.
-        Dim RowArray() As String = i.Split("¿")
+        Dim RowArray() As String = e.Item.Value.Split("¿")
         Dim action As String = e.Item.Text
 
         If action = "Delete" Then
