@@ -178,9 +178,7 @@ Public Class admin_hostsoperatingsystems_operatingsystems_aspx
     End Function
 
     Public Sub __DataBind__control14(sender As Object, e As EventArgs)
-        Dim item As GridItem
         Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-        item = CType(literal.BindingContainer, GridItem)
         literal.SetDataBoundString(0, Convert.ToString(Me.Eval("OperatingSystemID"), CultureInfo.CurrentCulture))
     End Sub
 
@@ -299,9 +297,7 @@ Public Class admin_hostsoperatingsystems_operatingsystems_aspx
     End Function
 
     Public Sub __DataBind__control26(sender As Object, e As EventArgs)
-        Dim item As GridItem
         Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-        item = CType(literal.BindingContainer, GridItem)
         literal.SetDataBoundString(0, Convert.ToString(HttpUtility.HtmlEncode(Me.Eval("OperatingSystem").ToString()), CultureInfo.CurrentCulture))
     End Sub
 
@@ -321,9 +317,7 @@ Public Class admin_hostsoperatingsystems_operatingsystems_aspx
     End Function
 
     Public Sub __DataBinding__control25(sender As Object, e As EventArgs)
-        Dim item As GridItem
         Dim button As WebControls.LinkButton = CType(sender, WebControls.LinkButton)
-        item = CType(button.BindingContainer, GridItem)
         button.CommandArgument = Convert.ToString(Me.Eval("OperatingSystemID"), CultureInfo.CurrentCulture)
     End Sub
 
@@ -362,9 +356,7 @@ Public Class admin_hostsoperatingsystems_operatingsystems_aspx
     End Function
 
     Public Sub __DataBind__control29(sender As Object, e As EventArgs)
-        Dim item As GridItem
         Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-        item = CType(literal.BindingContainer, GridItem)
         literal.SetDataBoundString(0, Convert.ToString(HttpUtility.HtmlEncode(Me.Eval("HostType").ToString()), CultureInfo.CurrentCulture))
     End Sub
 
@@ -438,9 +430,7 @@ Public Class admin_hostsoperatingsystems_operatingsystems_aspx
     End Function
 
     Public Sub __DataBind__control35(sender As Object, e As EventArgs)
-        Dim item As GridItem
         Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-        item = CType(literal.BindingContainer, GridItem)
         literal.SetDataBoundString(0, Convert.ToString(Me.Eval("HeartbeatStartHour"), CultureInfo.CurrentCulture))
     End Sub
 
@@ -479,9 +469,7 @@ Public Class admin_hostsoperatingsystems_operatingsystems_aspx
     End Function
 
     Public Sub __DataBind__control39(sender As Object, e As EventArgs)
-        Dim item As GridItem
         Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-        item = CType(literal.BindingContainer, GridItem)
         literal.SetDataBoundString(0, Convert.ToString(Me.Eval("HeartbeatEndHour"), CultureInfo.CurrentCulture))
     End Sub
 
